@@ -8,11 +8,11 @@ Public Class Form1
         Timer1.Enabled = False
         ' Int truncates the counter reading, e.g. 37.8 becomes 37. The value must stay within the
         ' bar's 0 to 100 range or the assignment throws.
-        pbCPU1.Value = Int(CPU1.NextValue)
+        pbCPU1.Value = Math.Max(0, Int(CPU1.NextValue))
         Label4.Text = pbCPU1.Value.ToString & " %"
-        pbCPU2.Value = Int(CPU2.NextValue)
+        pbCPU2.Value = Math.Max(0, Int(CPU2.NextValue))
         Label5.Text = pbCPU2.Value.ToString & " %"
-        pbLoad.Value = Int(CPUAvage.NextValue)
+        pbLoad.Value = Math.Max(0, Int(CPUAvage.NextValue))
         Label6.Text = pbLoad.Value.ToString & " %"
         Timer1.Enabled = True
     End Sub
@@ -33,6 +33,11 @@ Public Class Form1
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
+    End Sub
+
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' A tray icon left visible keeps Mono from ending the process.
+        NotifyIcon1.Visible = False
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -120,6 +125,7 @@ Public Class Form1
                 End Select
             Next
             WebVersion = Major & "." & Minor & "." & Build & "." & Revision
+            My.Settings.LastCheckIn = System.DateTime.Now
             Select Case True
                 Case My.Application.Info.Version = New Version(Major, Minor, Build, Revision)
                     Return "Up To Date"
@@ -128,7 +134,6 @@ Public Class Form1
                 Case My.Application.Info.Version < New Version(Major, Minor, Build, Revision)
                     Return "Update Available"
             End Select
-            My.Settings.LastCheckIn = System.DateTime.Now
         Catch ex As Exception
             WebEventLogger.WriteEntry(ex.ToString, EventLogEntryType.Error)
             My.Application.Log.WriteEntry(ex.ToString, TraceEventType.Error, 69)
