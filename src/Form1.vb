@@ -79,69 +79,70 @@ Public Class Form1
     End Sub
 
     Private Sub CheckForUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdateToolStripMenuItem.Click
-        ' RunWorkerAsync throws InvalidOperationException if an earlier check is still running.
-        bwWebUpdate.RunWorkerAsync()
+        ' An earlier check that is still running is left to finish, as RunWorkerAsync would throw.
+        If bwWebUpdate.IsBusy = False Then bwWebUpdate.RunWorkerAsync()
     End Sub
 
     Public Function CheckForUpDatesViaWeb(ByVal VersionsType As String) As Object
-        Dim WebEventLogger As New System.Diagnostics.EventLog("Application", ".", "One Click Backup - Home")
-        Try
-            If My.Computer.Network.IsAvailable = False Then
-                My.Application.Log.WriteEntry("Internet connect is not available, Can check for update.", TraceEventType.Information, 69)
-                Return "NO Network"
-            End If
-        Catch ex As Exception
-            WebEventLogger.WriteEntry(ex.ToString, EventLogEntryType.Error)
-            My.Application.Log.WriteEntry(ex.ToString, TraceEventType.Error, 69)
-        End Try
-        Try
+        Using WebEventLogger As New System.Diagnostics.EventLog("Application", ".", "One Click Backup - Home")
+            Try
+                If My.Computer.Network.IsAvailable = False Then
+                    My.Application.Log.WriteEntry("Internet connect is not available, Can check for update.", TraceEventType.Information, 69)
+                    Return "NO Network"
+                End If
+            Catch ex As Exception
+                WebEventLogger.WriteEntry(ex.ToString, EventLogEntryType.Error)
+                My.Application.Log.WriteEntry(ex.ToString, TraceEventType.Error, 69)
+            End Try
+            Try
 
-            Dim doc As New System.Xml.XmlDocument
-            Dim readerSettings As New System.Xml.XmlReaderSettings
-            ' Ignore skips a DOCTYPE in the downloaded file instead of throwing on it.
-            readerSettings.DtdProcessing = System.Xml.DtdProcessing.Ignore
-            Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create("http://www.vendor.example/2CPUMonitor/Version.xml", readerSettings)
-                doc.Load(reader)
-            End Using
-            Dim Versions As System.Xml.XmlNode
-            Dim Major, Minor, Build, Revision As Single
-            ' Either type reads the first child under the versions root and stops.
-            For Each Versions In doc("versions")
-                Select Case VersionsType
-                    Case "Beta"
-                        ' Val reads only the leading number and gives 0 for text that is not
-                        ' numeric.
-                        Major = Val(Versions("main").InnerXml)
-                        Minor = Val(Versions("secondary").InnerXml)
-                        Build = Val(Versions("build").InnerXml)
-                        Revision = Val(Versions("revision").InnerXml)
-                        Exit For
-                    Case "Release"
-                        Major = Val(Versions("main").InnerXml)
-                        Minor = Val(Versions("secondary").InnerXml)
-                        Build = Val(Versions("build").InnerXml)
-                        Revision = Val(Versions("revision").InnerXml)
-                        Exit For
+                Dim doc As New System.Xml.XmlDocument
+                Dim readerSettings As New System.Xml.XmlReaderSettings
+                ' Ignore skips a DOCTYPE in the downloaded file instead of throwing on it.
+                readerSettings.DtdProcessing = System.Xml.DtdProcessing.Ignore
+                Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create("http://www.vendor.example/2CPUMonitor/Version.xml", readerSettings)
+                    doc.Load(reader)
+                End Using
+                Dim Versions As System.Xml.XmlNode
+                Dim Major, Minor, Build, Revision As Single
+                ' Either type reads the first child under the versions root and stops.
+                For Each Versions In doc("versions")
+                    Select Case VersionsType
+                        Case "Beta"
+                            ' Val reads only the leading number and gives 0 for text that is not
+                            ' numeric.
+                            Major = Val(Versions("main").InnerXml)
+                            Minor = Val(Versions("secondary").InnerXml)
+                            Build = Val(Versions("build").InnerXml)
+                            Revision = Val(Versions("revision").InnerXml)
+                            Exit For
+                        Case "Release"
+                            Major = Val(Versions("main").InnerXml)
+                            Minor = Val(Versions("secondary").InnerXml)
+                            Build = Val(Versions("build").InnerXml)
+                            Revision = Val(Versions("revision").InnerXml)
+                            Exit For
+                    End Select
+                Next
+                WebVersion = Major & "." & Minor & "." & Build & "." & Revision
+                My.Settings.LastCheckIn = System.DateTime.Now
+                Select Case True
+                    Case My.Application.Info.Version = New Version(Major, Minor, Build, Revision)
+                        Return "Up To Date"
+                    Case My.Application.Info.Version > New Version(Major, Minor, Build, Revision)
+                        Return "Up To Date"
+                    Case My.Application.Info.Version < New Version(Major, Minor, Build, Revision)
+                        Return "Update Available"
                 End Select
-            Next
-            WebVersion = Major & "." & Minor & "." & Build & "." & Revision
-            My.Settings.LastCheckIn = System.DateTime.Now
-            Select Case True
-                Case My.Application.Info.Version = New Version(Major, Minor, Build, Revision)
-                    Return "Up To Date"
-                Case My.Application.Info.Version > New Version(Major, Minor, Build, Revision)
-                    Return "Up To Date"
-                Case My.Application.Info.Version < New Version(Major, Minor, Build, Revision)
-                    Return "Update Available"
-            End Select
-        Catch ex As Exception
-            WebEventLogger.WriteEntry(ex.ToString, EventLogEntryType.Error)
-            My.Application.Log.WriteEntry(ex.ToString, TraceEventType.Error, 69)
-        End Try
-        ' Reached only when the download or parse threw, because every comparison above returns.
-        WebEventLogger.WriteEntry("Was not Able to connect with update Server", EventLogEntryType.Error)
-        My.Application.Log.WriteEntry("Was not Able to connect with update Server", TraceEventType.Warning, 70)
-        Return "Error"
+            Catch ex As Exception
+                WebEventLogger.WriteEntry(ex.ToString, EventLogEntryType.Error)
+                My.Application.Log.WriteEntry(ex.ToString, TraceEventType.Error, 69)
+            End Try
+            ' Reached only when the download or parse threw, because every comparison above returns.
+            WebEventLogger.WriteEntry("Was not Able to connect with update Server", EventLogEntryType.Error)
+            My.Application.Log.WriteEntry("Was not Able to connect with update Server", TraceEventType.Warning, 70)
+            Return "Error"
+        End Using
     End Function
 
 

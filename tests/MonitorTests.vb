@@ -133,6 +133,17 @@ Public Class MonitorTests
         Assert.True(Settings.LastCheckIn > Date.Now.AddMinutes(-1))
         File.Delete(VersionFile)
         Assert.Equal("Error", form.CheckForUpDatesViaWeb("Release"))
+        ' From the tray menu, a second click while the first check runs leaves it to finish.
+        form.CheckForUpdateToolStripMenuItem.PerformClick()
+        form.CheckForUpdateToolStripMenuItem.PerformClick()
+        Dim until As Date = Date.Now.AddSeconds(10)
+        Do While form.bwWebUpdate.IsBusy AndAlso Date.Now < until
+            For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If box IsNot form Then box.Invoke(Sub() box.Close())
+            Next
+            Application.DoEvents()
+        Loop
+        Assert.False(form.bwWebUpdate.IsBusy)
     End Sub
 
     <Fact>
