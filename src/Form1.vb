@@ -1,5 +1,5 @@
 Public Class Form1
-    Dim objHide As Boolean = False
+    Dim isHidden As Boolean = False
     Dim WebVersion As String
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -18,16 +18,14 @@ Public Class Form1
     End Sub
 
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
-        Dim isShown As Boolean = True
-        ' The flag toggles visibility. False hides the form, and True, through isShown, shows it
-        ' again.
-        Select Case objHide
+        ' The flag toggles visibility. False hides the form, and True shows it again.
+        Select Case isHidden
             Case False
                 Hide()
-                objHide = True
-            Case isShown
+                isHidden = True
+            Case True
                 Show()
-                objHide = False
+                isHidden = False
         End Select
     End Sub
 
