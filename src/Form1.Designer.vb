@@ -35,7 +35,7 @@ Partial Class Form1
         Me.Label6 = New System.Windows.Forms.Label
         Me.CPU1 = New System.Diagnostics.PerformanceCounter
         Me.CPU2 = New System.Diagnostics.PerformanceCounter
-        Me.CPUAvage = New System.Diagnostics.PerformanceCounter
+        Me.CPUAverage = New System.Diagnostics.PerformanceCounter
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
@@ -46,7 +46,7 @@ Partial Class Form1
         Me.bwWebUpdate = New System.ComponentModel.BackgroundWorker
         CType(Me.CPU1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.CPU2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CPUAvage, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CPUAverage, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -137,11 +137,11 @@ Partial Class Form1
         Me.CPU2.CounterName = "% Processor Time"
         Me.CPU2.InstanceName = "1"
         '
-        'CPUAvage
+        'CPUAverage
         '
-        Me.CPUAvage.CategoryName = "Processor"
-        Me.CPUAvage.CounterName = "% Processor Time"
-        Me.CPUAvage.InstanceName = "_Total"
+        Me.CPUAverage.CategoryName = "Processor"
+        Me.CPUAverage.CounterName = "% Processor Time"
+        Me.CPUAverage.InstanceName = "_Total"
         '
         'Timer1
         '
@@ -209,7 +209,7 @@ Partial Class Form1
         Me.TopMost = True
         CType(Me.CPU1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CPU2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CPUAvage, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CPUAverage, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip1.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -226,7 +226,7 @@ Partial Class Form1
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents CPU1 As System.Diagnostics.PerformanceCounter
     Friend WithEvents CPU2 As System.Diagnostics.PerformanceCounter
-    Friend WithEvents CPUAvage As System.Diagnostics.PerformanceCounter
+    Friend WithEvents CPUAverage As System.Diagnostics.PerformanceCounter
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip

@@ -12,7 +12,7 @@ Public Class Form1
         Label4.Text = pbCPU1.Value.ToString & " %"
         pbCPU2.Value = Math.Max(0, Int(CPU2.NextValue))
         Label5.Text = pbCPU2.Value.ToString & " %"
-        pbLoad.Value = Math.Max(0, Int(CPUAvage.NextValue))
+        pbLoad.Value = Math.Max(0, Int(CPUAverage.NextValue))
         Label6.Text = pbLoad.Value.ToString & " %"
         Timer1.Enabled = True
     End Sub
