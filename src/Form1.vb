@@ -101,24 +101,24 @@ Public Class Form1
                 Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create("http://www.vendor.example/2CPUMonitor/Version.xml", readerSettings)
                     doc.Load(reader)
                 End Using
-                Dim Versions As System.Xml.XmlNode
+                Dim VersionNode As System.Xml.XmlNode
                 Dim Major, Minor, Build, Revision As Single
                 ' Either type reads the first child under the versions root and stops.
-                For Each Versions In doc("versions")
+                For Each VersionNode In doc("versions")
                     Select Case VersionsType
                         Case "Beta"
                             ' Val reads only the leading number and gives 0 for text that is not
                             ' numeric.
-                            Major = Val(Versions("main").InnerXml)
-                            Minor = Val(Versions("secondary").InnerXml)
-                            Build = Val(Versions("build").InnerXml)
-                            Revision = Val(Versions("revision").InnerXml)
+                            Major = Val(VersionNode("main").InnerXml)
+                            Minor = Val(VersionNode("secondary").InnerXml)
+                            Build = Val(VersionNode("build").InnerXml)
+                            Revision = Val(VersionNode("revision").InnerXml)
                             Exit For
                         Case "Release"
-                            Major = Val(Versions("main").InnerXml)
-                            Minor = Val(Versions("secondary").InnerXml)
-                            Build = Val(Versions("build").InnerXml)
-                            Revision = Val(Versions("revision").InnerXml)
+                            Major = Val(VersionNode("main").InnerXml)
+                            Minor = Val(VersionNode("secondary").InnerXml)
+                            Build = Val(VersionNode("build").InnerXml)
+                            Revision = Val(VersionNode("revision").InnerXml)
                             Exit For
                     End Select
                 Next
